@@ -1,0 +1,2 @@
+CREATE TABLE AddressBook (Id INTEGER PRIMARY KEY AUTOINCREMENT, NameComplete TEXT, AddressComplete TEXT, Occupation TEXT, Firm TEXT, Private BIT, Notes TEXT, PhoneHome TEXT, PhoneMobile TEXT, PhoneOffice TEXT, PhoneFax TEXT, Email TEXT, Web TEXT);
+CREATE TABLE Schedule (Id INTEGER PRIMARY KEY AUTOINCREMENT, HourFrom DATETIME, HourTo DATETIME, Name TEXT, Reason TEXT, Site TEXT, Period TEXT, Reminders BIT, RemindersDay SMALLINT);
