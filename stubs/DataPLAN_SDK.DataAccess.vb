@@ -130,8 +130,8 @@ Namespace DataPLAN_SDK.Rules
         End Function
 
         ''' <summary>
-        ''' Turns Jet SQL into SQLite's: outside quoted text, &amp; becomes || and a #date# literal
-        ''' becomes a parameter holding that date.
+        ''' Turns Jet SQL into SQLite's: outside quoted text, &amp; becomes ||, LEFT( becomes [LEFT]( and a
+        ''' #date# literal becomes a parameter holding that date.
         ''' </summary>
         Private Function CreateCommand(ByVal sql As String, ByVal connection As CommandConnection) As DbCommand
             Dim command As DbCommand = connection.Connection.CreateCommand()
@@ -149,6 +149,10 @@ Namespace DataPLAN_SDK.Rules
                     i = close
                 ElseIf c = "&"c Then
                     text.Append("||")
+                ElseIf String.Compare(sql, i, "LEFT(", 0, 5, True) = 0 AndAlso (i = 0 OrElse Not Char.IsLetterOrDigit(sql(i - 1))) Then
+                    ' LEFT is a keyword of SQLite's: Jet's function is called by its quoted name.
+                    text.Append("[LEFT]")
+                    i += 3
                 ElseIf c = "#"c Then
                     Dim close As Integer = sql.IndexOf("#"c, i + 1)
                     Dim name As String = "@d" & command.Parameters.Count

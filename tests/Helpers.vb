@@ -1,0 +1,104 @@
+Imports System.IO
+Imports System.Reflection
+Imports DataPLAN_SDK.Rules.Security
+
+''' <summary>
+''' Each test starts as the host starts the plug-in: a fresh archive folder, every permission held,
+''' and a new LibraryManager, which loads the sub-library in Library\PeopleLibrary.
+''' </summary>
+Public MustInherit Class HostTest
+    Implements IDisposable
+
+    Protected Library As PeopleLibrary.Common.LibraryManager
+    Protected SubLibraryCalls As New List(Of String)
+    Private m_Folder As String = Path.Combine(Path.GetTempPath(), "PeopleLibraryTest" & Guid.NewGuid.ToString("N"))
+
+    Protected Sub New()
+        DataPLAN_SDK.Rules.Setting.SettingArchive.ServerPath = m_Folder
+        DataPLAN_SDK.Rules.Setting.SettingArchive.SettingCommonFolder = "\Archivio"
+        AppDomain.CurrentDomain.SetData("SubLibraryCalls", SubLibraryCalls)
+        Library = New PeopleLibrary.Common.LibraryManager
+    End Sub
+
+    Protected Shared Sub Deny(ByVal type As PermitionType)
+        SetPermission("PeopleLibrary", type, False)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each type As PermitionType In [Enum].GetValues(GetType(PermitionType))
+            SetPermission("PeopleLibrary", type, True)
+        Next
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        If Directory.Exists(m_Folder) Then Directory.Delete(m_Folder, True)
+    End Sub
+
+End Class
+
+''' <summary>
+''' Drives the forms as a user does: keys, mouse events, and answers to the modal dialogs that open.
+''' </summary>
+Public Module UI
+
+    ''' <summary>
+    ''' Runs action; each modal form that opens meanwhile gets the next answer, in order. A modal
+    ''' form with no answer left is cancelled, and the test fails.
+    ''' </summary>
+    Public Sub WithAnswers(ByVal action As Action, ByVal ParamArray answers() As Action(Of Form))
+        Dim queue As New Queue(Of Action(Of Form))(answers)
+        Dim seen As New HashSet(Of Form)
+        Dim unexpected As Integer = 0
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       Dim modal As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
+                                       If modal Is Nothing Then Return
+                                       seen.Add(modal)
+                                       Dim reply As Action(Of Form) = Answer(DialogResult.Cancel)
+                                       If queue.Count > 0 Then reply = queue.Dequeue() Else unexpected += 1
+                                       ' Answered from the message loop, so that the timer goes on ticking
+                                       ' for the dialogs that the answer opens.
+                                       modal.BeginInvoke(Sub() reply(modal))
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Assert.Empty(queue)
+        Assert.Equal(0, unexpected)
+    End Sub
+
+    Public Function Answer(ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(f) f.DialogResult = result
+    End Function
+
+    ''' <summary>
+    ''' Checks a message box's text and closes it with result.
+    ''' </summary>
+    Public Function Message(ByVal text As String, ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(f)
+                   Assert.Equal(text, f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                   f.DialogResult = result
+               End Sub
+    End Function
+
+    Public Sub Raise(ByVal control As Control, ByVal handler As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {args})
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Press(ByVal control As Control, ByVal key As Keys)
+        Raise(control, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    Public Sub SelectRow(ByVal grid As DataGridView, ByVal index As Integer)
+        grid.ClearSelection()
+        grid.Rows(index).Selected = True
+    End Sub
+
+    Public Function Shown(Of T As Form)(ByVal frm As T) As T
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+End Module
