@@ -208,7 +208,7 @@ Public Class frmSchedule_Single
             Dim dtTmp As Data.Common.ScheduleDataTable = Rules.Common.Schedule.GetList(cmbDate.Value, cmbDate.Value)
             ' Search starts at 07.00 with a one-hour slot; the text is parsed with the current
             ' culture.
-            Dim dtFrom As DateTime = DateTime.Parse(cmbDate.Value & " 07.00")
+            Dim dtFrom As DateTime = DateTime.Parse(cmbDate.Value & " 07:00")
             Dim dtTo As DateTime = dtFrom.AddHours(1)
 
             If (dtTmp.Rows.Count > 0) Then
