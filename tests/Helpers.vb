@@ -28,9 +28,13 @@ Public MustInherit Class HostTest
         For Each type As PermitionType In [Enum].GetValues(GetType(PermitionType))
             SetPermission("PeopleLibrary", type, True)
         Next
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+        For Each f As Form In Dialogs.Concat(Application.OpenForms.Cast(Of Form)).ToList()
             f.Dispose()
         Next
+        Dialogs.Clear()
+        ' Forms that were never shown are finalized now, while the display is there.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If Directory.Exists(m_Folder) Then Directory.Delete(m_Folder, True)
     End Sub
 
@@ -42,6 +46,11 @@ End Class
 Public Module UI
 
     ''' <summary>
+    ''' The dialogs that opened, disposed after each test.
+    ''' </summary>
+    Public Dialogs As New List(Of Form)
+
+    ''' <summary>
     ''' Runs action; each modal form that opens meanwhile gets the next answer, in order. A modal
     ''' form with no answer left is cancelled, and the test fails.
     ''' </summary>
@@ -49,20 +58,38 @@ Public Module UI
         Dim queue As New Queue(Of Action(Of Form))(answers)
         Dim seen As New HashSet(Of Form)
         Dim unexpected As Integer = 0
+        Dim failure As Exception = Nothing
+        Dim clock As Stopwatch = Stopwatch.StartNew()
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick, Sub()
+                                       If clock.Elapsed.TotalSeconds > 20 Then
+                                           ' A dialog left open: close them all, and the test fails.
+                                           failure = If(failure, New TimeoutException("A dialog was left open"))
+                                           For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToList()
+                                               f.DialogResult = DialogResult.Cancel
+                                           Next
+                                       End If
                                        Dim modal As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
                                        If modal Is Nothing Then Return
                                        seen.Add(modal)
+                                       Dialogs.Add(modal)
                                        Dim reply As Action(Of Form) = Answer(DialogResult.Cancel)
                                        If queue.Count > 0 Then reply = queue.Dequeue() Else unexpected += 1
                                        ' Answered from the message loop, so that the timer goes on ticking
                                        ' for the dialogs that the answer opens.
-                                       modal.BeginInvoke(Sub() reply(modal))
+                                       modal.BeginInvoke(Sub()
+                                                             Try
+                                                                 reply(modal)
+                                                             Catch ex As Exception
+                                                                 failure = If(failure, ex)
+                                                                 modal.DialogResult = DialogResult.Cancel
+                                                             End Try
+                                                         End Sub)
                                    End Sub
             timer.Start()
             action()
         End Using
+        If failure IsNot Nothing Then Throw New Exception("A dialog's answer failed", failure)
         Assert.Empty(queue)
         Assert.Equal(0, unexpected)
     End Sub
@@ -95,9 +122,14 @@ Public Module UI
         grid.Rows(index).Selected = True
     End Sub
 
+    ''' <summary>
+    ''' Shows the form; a dialog that opens meanwhile (an error) fails the test.
+    ''' </summary>
     Public Function Shown(Of T As Form)(ByVal frm As T) As T
-        frm.Show()
-        Application.DoEvents()
+        WithAnswers(Sub()
+                        frm.Show()
+                        Application.DoEvents()
+                    End Sub)
         Return frm
     End Function
 
