@@ -5,7 +5,7 @@ Namespace Rules.Common
 #Region "Lista"
         ''' <summary>
         ''' The read permission check runs before any row is built. Rows come out in ascending Day
-        ''' order (1 to 6, then 7, 14, 21, then 30), eleven rows in all, with a month counted as 30
+        ''' order (1 to 6, then 7, 14, 21, then 30), ten rows in all, with a month counted as 30
         ''' days.
         ''' </summary>
         Friend Function GetList() As PeopleLibrary.Data.Common.RemindersDayDataTable
