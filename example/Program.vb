@@ -17,7 +17,7 @@ Public Class frmMain
     Private m_Library As PeopleLibrary.Common.LibraryManager
     Private WithEvents tvMenu As New TreeView With {.Dock = DockStyle.Fill}
     Private WithEvents mnuLicense As New ToolStripMenuItem("Licenza...")
-    Private dgvTrash As New DataGridView With {.Dock = DockStyle.Bottom, .Height = 150, .ReadOnly = True}
+    Private dgvTrash As New DataGridView With {.Dock = DockStyle.Bottom, .Height = 150, .ReadOnly = True, .AllowUserToAddRows = False}
 
     Public Sub New()
         ' L'archivio sta nella cartella Archivio accanto al programma
