@@ -63,8 +63,9 @@ Public Class ScheduleTests
         Assert.Equal(DayOfWeek.Monday, frm.cmbDateFrom.Value.DayOfWeek)
         Assert.Equal(frm.cmbDateFrom.Value.AddDays(6), frm.cmbDateTo.Value)
         check()
+        Dim monday As Date = frm.cmbDateFrom.Value
         frm.btnDayNext.PerformClick()
-        Assert.Equal(Today.AddDays(7), frm.cmbDateFrom.Value.AddDays(Today.DayOfWeek + If(Today.DayOfWeek = DayOfWeek.Sunday, 6, -1)))
+        Assert.Equal({monday.AddDays(7), monday.AddDays(13)}, {frm.cmbDateFrom.Value, frm.cmbDateTo.Value})
         check()
         frm.cmbStep.SelectedIndex = 2
         Assert.Equal(New Date(Today.Year, Today.Month, 1), frm.cmbDateFrom.Value)
