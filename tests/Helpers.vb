@@ -73,7 +73,7 @@ Public Module UI
                                        If modal Is Nothing Then Return
                                        seen.Add(modal)
                                        Dialogs.Add(modal)
-                                       Dim reply As Action(Of Form) = Answer(DialogResult.Cancel)
+                                       Dim reply As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.Cancel
                                        If queue.Count > 0 Then reply = queue.Dequeue() Else unexpected += 1
                                        ' Answered from the message loop, so that the timer goes on ticking
                                        ' for the dialogs that the answer opens.
@@ -93,10 +93,6 @@ Public Module UI
         Assert.Empty(queue)
         Assert.Equal(0, unexpected)
     End Sub
-
-    Public Function Answer(ByVal result As DialogResult) As Action(Of Form)
-        Return Sub(f) f.DialogResult = result
-    End Function
 
     ''' <summary>
     ''' Checks a message box's text and closes it with result.
