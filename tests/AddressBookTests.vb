@@ -10,7 +10,7 @@ Imports PeopleLibrary.Rules.Common
 Public Class AddressBookTests
     Inherits HostTest
 
-    Private Shared Sub AddContact(ByVal name As String, Optional ByVal address As String = "", Optional ByVal email As String = "", Optional ByVal web As String = "", Optional ByVal phone As String = "", Optional ByVal fax As String = "")
+    Friend Shared Sub AddContact(ByVal name As String, Optional ByVal address As String = "", Optional ByVal email As String = "", Optional ByVal web As String = "", Optional ByVal phone As String = "", Optional ByVal fax As String = "")
         Dim table As New Common.AddressBookDataTable
         Dim row As Common.AddressBookRow = table.NewRow
         row.NameComplete = name

@@ -98,11 +98,7 @@ Public Class ScheduleTests
 
     <Fact>
     Public Sub NewAppointmentTakesAContactReminderAndTheProposedHour()
-        Dim table As New Common.AddressBookDataTable
-        Dim contact As Common.AddressBookRow = table.NewRow
-        contact.NameComplete = "Bianchi Anna"
-        table.Rows.Add(contact)
-        AddressBook.AddNew(table)
+        AddressBookTests.AddContact("Bianchi Anna")
         Dim frm = Shown(New frmSchedule)
         WithAnswers(Sub() Press(frm, Keys.F3),
                     Sub(f)
