@@ -122,6 +122,13 @@ Public Class AddressBookTests
     End Sub
 
     <Fact>
+    Public Sub EscapeThenNoLeavesTheNewContactUnsaved()
+        Dim card As New frmAddressBook_Single(0)
+        Assert.Equal(DialogResult.Cancel, EscapedWithoutSaving(card, card.txtNameComplete, "Rossi Mario"))
+        Assert.Equal("Verdi Giuseppe", Found(Nothing))
+    End Sub
+
+    <Fact>
     Public Sub ModifyOfAnotherEntitysContactGoesToItsLibrary()
         Dim frm = Shown(New frmAddressBook(True))
         SelectRow(frm.DGW, 0)

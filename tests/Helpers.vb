@@ -68,6 +68,8 @@ Public Module UI
                                            For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToList()
                                                f.DialogResult = DialogResult.Cancel
                                            Next
+                                           ' Under Mono the modal loop of a disposed dialog never ends: leave it.
+                                           If seen.Any(Function(f) f.IsDisposed) Then Throw failure
                                        End If
                                        Dim modal As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
                                        If modal Is Nothing Then Return
@@ -102,6 +104,21 @@ Public Module UI
                    Assert.Equal(text, f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                    f.DialogResult = result
                End Sub
+    End Function
+
+    ''' <summary>
+    ''' Shows an edit form modal, types text into one of its boxes, then leaves it with Escape and
+    ''' "No" to saving; gives what ShowDialog returned.
+    ''' </summary>
+    Public Function EscapedWithoutSaving(ByVal card As Form, ByVal box As TextBox, ByVal text As String) As DialogResult
+        Dim result As DialogResult = DialogResult.None
+        WithAnswers(Sub() result = card.ShowDialog(),
+                    Sub(f)
+                        box.Text = text
+                        Press(f, Keys.Escape)
+                    End Sub,
+                    Message("Salvare le modifiche?", DialogResult.No))
+        Return result
     End Function
 
     Public Sub Raise(ByVal control As Control, ByVal handler As String, ByVal args As EventArgs)

@@ -142,9 +142,12 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub ModifyWithF2LoadsTheAppointmentAndKeepsItsHour()
-        AddSlot(Today.AddHours(9), 3, 7)
+    Public Sub ModifyWithF2FromTheWeekViewLoadsTheAppointmentAndKeepsItsDayAndHour()
+        ' The Tuesday of this week, not the first day that the week view shows.
+        Dim tuesday As Date = Today.AddDays(1 - (Today.DayOfWeek + 6) Mod 7)
+        AddSlot(tuesday.AddHours(9), 3, 7)
         Dim frm = Shown(New frmSchedule)
+        frm.cmbStep.SelectedIndex = 1
         WithAnswers(Sub() Press(frm, Keys.F2),
                     Sub(f)
                         Dim card = CType(f, frmSchedule_Single)
@@ -153,9 +156,34 @@ Public Class ScheduleTests
                         card.btnSave.PerformClick()
                     End Sub,
                     Message("Sei sicuro?", DialogResult.Yes))
-        Dim stored = Assert.Single(Schedule.GetList(Today, Today).Rows.Cast(Of Common.ScheduleRow))
+        Dim stored = Assert.Single(Schedule.GetList(tuesday, tuesday).Rows.Cast(Of Common.ScheduleRow))
         Assert.Equal({"Sala riunioni", "1 settimana"}, {stored.Site, stored.RemindersDayDescription})
+        Assert.Equal(tuesday.AddHours(9), stored.HourFrom)
         Assert.Equal("Sala riunioni", frm.DGW_Schedule.Rows(0).Cells(7).Value)
+    End Sub
+
+    <Fact>
+    Public Sub MonthStepShowsWholeMonthsAfterAThirtyDayOne()
+        AddSlot(New Date(2030, 10, 31, 9, 0, 0), 1)
+        AddSlot(New Date(2030, 12, 31, 9, 0, 0), 1)
+        Dim frm = Shown(New frmSchedule)
+        frm.cmbStep.SelectedIndex = 2
+        frm.cmbDateFrom.Value = New Date(2030, 11, 1)
+        frm.cmbDateTo.Value = New Date(2030, 11, 30)
+        frm.btnDayNext.PerformClick()
+        Assert.Equal({New Date(2030, 12, 1), New Date(2030, 12, 31)}, {frm.cmbDateFrom.Value, frm.cmbDateTo.Value})
+        Assert.Equal("Appuntamenti: 1", frm.lblScheduleCount.Text)
+        frm.btnDayPrevious.PerformClick()
+        frm.btnDayPrevious.PerformClick()
+        Assert.Equal({New Date(2030, 10, 1), New Date(2030, 10, 31)}, {frm.cmbDateFrom.Value, frm.cmbDateTo.Value})
+        Assert.Equal("Appuntamenti: 1", frm.lblScheduleCount.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EscapeThenNoLeavesTheAppointmentUnchanged()
+        Dim card As New frmSchedule_Single(AddSlot(Today.AddHours(9), 1), Today)
+        Assert.Equal(DialogResult.Cancel, EscapedWithoutSaving(card, card.txtSite, "Sala riunioni"))
+        Assert.Equal("Ufficio", Schedule.GetList(Today, Today)(0).Site)
     End Sub
 
     <Fact>

@@ -27,7 +27,7 @@ Public Class frmAddressBook_Single
                 ' This goes through the normal save, so the user is asked to confirm a second
                 ' time. Answering No there, or Cancel here, leaves the form open.
                 Case DialogResult.Yes : btnSave_Click(btnSave, EventArgs.Empty)
-                Case DialogResult.No : Me.Dispose()
+                Case DialogResult.No : Me.Close()
             End Select
         End If
     End Sub

@@ -191,7 +191,8 @@ Public Class frmSchedule
 
             Case 2 '"mese"
                 cmbDateFrom.Value = cmbDateFrom.Value.AddMonths(-1)
-                cmbDateTo.Value = cmbDateTo.Value.AddMonths(-1)
+                ' The end is the last day of the start's month, whatever month was shown before.
+                cmbDateTo.Value = cmbDateFrom.Value.AddDays(1 - cmbDateFrom.Value.Day).AddMonths(1).AddDays(-1)
 
             Case 3 '"anno"
                 cmbDateFrom.Value = cmbDateFrom.Value.AddYears(-1)
@@ -213,7 +214,7 @@ Public Class frmSchedule
                 cmbDateFrom.Value = cmbDateFrom.Value.AddDays(7)
 
             Case 2 '"mese"
-                cmbDateTo.Value = cmbDateTo.Value.AddMonths(1)
+                cmbDateTo.Value = cmbDateFrom.Value.AddDays(1 - cmbDateFrom.Value.Day).AddMonths(2).AddDays(-1)
                 cmbDateFrom.Value = cmbDateFrom.Value.AddMonths(1)
 
             Case 3 '"anno"

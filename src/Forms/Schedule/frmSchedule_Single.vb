@@ -51,7 +51,7 @@ Public Class frmSchedule_Single
             ' confirmation in btnSave_Click.
             Select Case Dialog.Show("Salvare le modifiche?", "Uscita...", MessageBoxButtons.YesNoCancel, Dialog.Icon.Question)
                 Case DialogResult.Yes : Call btnSave_Click(btnSave, System.EventArgs.Empty)
-                Case DialogResult.No : Me.Dispose()
+                Case DialogResult.No : Me.Close()
             End Select
 
         End If
@@ -70,6 +70,7 @@ Public Class frmSchedule_Single
             ' Only the first returned row is used. An empty result throws, and the error is shown.
             Dim drTmp As Data.Common.ScheduleRow = Rules.Common.Schedule.GetSingle(m_Id, Nothing)(0)
 
+            cmbDate.Value = drTmp.HourFrom.Date
             txtHourFrom.Text = FormatDateTime(drTmp.HourFrom, DateFormat.ShortTime)
             txtHourTo.Text = FormatDateTime(drTmp.HourTo, DateFormat.ShortTime)
             txtName.Text = drTmp.Name
