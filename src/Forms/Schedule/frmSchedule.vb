@@ -177,6 +177,14 @@ Public Class frmSchedule
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The last day of the date's month: the month view ends there, whatever month was shown
+    ''' before. DaysInMonth gives the last day, e.g. 29 for February 2024.
+    ''' </summary>
+    Private Function MonthEnd(ByVal day As Date) As Date
+        Return New Date(day.Year, day.Month, DateTime.DaysInMonth(day.Year, day.Month))
+    End Function
+
     Private Sub btnDayPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDayPrevious.Click
         Select Case cmbStep.SelectedIndex
             Case 0 '"giorno"
@@ -191,8 +199,7 @@ Public Class frmSchedule
 
             Case 2 '"mese"
                 cmbDateFrom.Value = cmbDateFrom.Value.AddMonths(-1)
-                ' The end is the last day of the start's month, whatever month was shown before.
-                cmbDateTo.Value = cmbDateFrom.Value.AddDays(1 - cmbDateFrom.Value.Day).AddMonths(1).AddDays(-1)
+                cmbDateTo.Value = MonthEnd(cmbDateFrom.Value)
 
             Case 3 '"anno"
                 cmbDateFrom.Value = cmbDateFrom.Value.AddYears(-1)
@@ -214,7 +221,7 @@ Public Class frmSchedule
                 cmbDateFrom.Value = cmbDateFrom.Value.AddDays(7)
 
             Case 2 '"mese"
-                cmbDateTo.Value = cmbDateFrom.Value.AddDays(1 - cmbDateFrom.Value.Day).AddMonths(2).AddDays(-1)
+                cmbDateTo.Value = MonthEnd(cmbDateFrom.Value.AddMonths(1))
                 cmbDateFrom.Value = cmbDateFrom.Value.AddMonths(1)
 
             Case 3 '"anno"
@@ -261,8 +268,7 @@ Public Class frmSchedule
 
             Case 2 '"mese"
                 cmbDateFrom.Value = New Date(Today.Year, Today.Month, 1)
-                ' DaysInMonth gives the last day, e.g. 29 for February 2024.
-                cmbDateTo.Value = New Date(cmbDateFrom.Value.Year, cmbDateFrom.Value.Month, DateTime.DaysInMonth(cmbDateFrom.Value.Year, cmbDateFrom.Value.Month))
+                cmbDateTo.Value = MonthEnd(cmbDateFrom.Value)
 
             Case 3 '"anno"
                 cmbDateFrom.Value = New Date(Today.Year, 1, 1)
