@@ -198,12 +198,7 @@ Public Class AddressBookTests
         AddContact("Rossi Mario")
         Deny(PermitionType.Modify)
         Dim frm = Shown(New frmAddressBook(True))
-        Assert.All({frm.btnNew, frm.btnModify, frm.btnDelete, frm.btnNewContext, frm.btnModifyContext, frm.btnDeleteContext}, Sub(b) Assert.False(b.Enabled))
-        WithAnswers(Sub()
-                        Press(frm, Keys.F3)
-                        Press(frm, Keys.F2)
-                        Press(frm, Keys.Delete)
-                    End Sub)
+        AssertEditingOff(frm, frm.btnNew, frm.btnModify, frm.btnDelete, frm.btnNewContext, frm.btnModifyContext, frm.btnDeleteContext)
         Assert.Equal("Trovati: 2", frm.lblRowCount.Text)
     End Sub
 

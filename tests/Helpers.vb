@@ -121,6 +121,19 @@ Public Module UI
         Return result
     End Function
 
+    ''' <summary>
+    ''' Checks that the form's New, Modify and Delete items are off, and that F3, F2 and Delete,
+    ''' which go through them, open nothing.
+    ''' </summary>
+    Public Sub AssertEditingOff(ByVal frm As Form, ByVal ParamArray items() As ToolStripItem)
+        Assert.All(items, Sub(b) Assert.False(b.Enabled))
+        WithAnswers(Sub()
+                        Press(frm, Keys.F3)
+                        Press(frm, Keys.F2)
+                        Press(frm, Keys.Delete)
+                    End Sub)
+    End Sub
+
     Public Sub Raise(ByVal control As Control, ByVal handler As String, ByVal args As EventArgs)
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {args})
         Application.DoEvents()
