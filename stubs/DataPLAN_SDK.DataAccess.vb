@@ -172,6 +172,11 @@ Namespace DataPLAN_SDK.Rules
 
         Private m_Registered As Boolean
 
+        ''' <summary>
+        ''' The Julian day number of day zero of OLE Automation dates (30 December 1899).
+        ''' </summary>
+        Private Const JulianOfOADateZero As Double = 2415018.5
+
         Private Sub RegisterFunctions()
             If m_Registered Then Return
             For Each f As Type In {GetType(JetDate), GetType(JetDay), GetType(JetMonth), GetType(JetYear), GetType(JetUCase), GetType(JetLeft)}
@@ -181,14 +186,14 @@ Namespace DataPLAN_SDK.Rules
         End Sub
 
         Private Function FromJulian(ByVal value As Object) As Date
-            Return Date.FromOADate(CDbl(value) - 2415018.5)
+            Return Date.FromOADate(CDbl(value) - JulianOfOADateZero)
         End Function
 
         <SqliteFunction(Name:="Date", Arguments:=0, FuncType:=FunctionType.Scalar)>
         Private Class JetDate
             Inherits SqliteFunction
             Public Overrides Function Invoke(ByVal args() As Object) As Object
-                Return Today.ToOADate() + 2415018.5
+                Return Today.ToOADate() + JulianOfOADateZero
             End Function
         End Class
 
