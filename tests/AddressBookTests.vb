@@ -204,6 +204,10 @@ Public Class AddressBookTests
 
     <Fact>
     Public Sub RulesRefuseWithoutPermission()
+        AddContact("Rossi Mario")
+        Deny(PermitionType.Modify)
+        Assert.Throws(Of Security.SecurityException)(Sub() AddressBook.Delete(AddressBook.GetList(Nothing)(0).Id))
+        Assert.Equal("Rossi Mario|Verdi Giuseppe", Found(Nothing))
         Deny(PermitionType.Add)
         Assert.Throws(Of Security.SecurityException)(Sub() AddContact("Rossi Mario"))
         Deny(PermitionType.Access)

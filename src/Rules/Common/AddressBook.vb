@@ -109,7 +109,7 @@ Namespace Rules.Common
         End Sub
 
         Friend Sub Delete(ByVal Id As Integer, Optional ByVal CommandConnection As DataPLAN_SDK.Rules.DataAccess.CommandConnection = Nothing)
-            DataPLAN_SDK.Rules.Security.HavePermission(Setting.Common.EntityName, DataPLAN_SDK.Rules.Security.PermitionType.ADD)
+            DataPLAN_SDK.Rules.Security.HavePermission(Setting.Common.EntityName, DataPLAN_SDK.Rules.Security.PermitionType.MODIFY)
             Dim MyCommandConnection As Boolean = False
 
             Try
