@@ -240,10 +240,21 @@ Public Class ScheduleTests
         Dim afternoon = AddSlot(Today.AddHours(12), 2)
         Assert.Equal("Fascia oraria inserita non disponibile.", Assert.Throws(Of Exception)(Sub() AddSlot(Today.AddHours(11), 2)).Message)
         Assert.Throws(Of Exception)(Sub() AddSlot(Today.AddHours(8), 2))
+        Assert.Throws(Of Exception)(Sub() AddSlot(Today.AddHours(8), 7))
+        AddSlot(Today.AddHours(7), 2)
         AddSlot(Today.AddDays(1).AddHours(11), 2)
         Schedule.Modify(Slot(Today.AddHours(12), 2, id:=afternoon))
         Assert.Throws(Of Exception)(Sub() Schedule.Modify(Slot(Today.AddHours(11), 2, id:=afternoon)))
-        Assert.Equal("09:00-12:00|12:00-14:00", Hours(Schedule.GetList(Today, Today)).Replace(Today.ToString("dd "), ""))
+        Assert.Equal("07:00-09:00|09:00-12:00|12:00-14:00", Hours(Schedule.GetList(Today, Today)).Replace(Today.ToString("dd "), ""))
+        ' Under a day-first culture, on a day up to the 12th.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            AddSlot(New Date(2030, 3, 5, 9, 0, 0), 3)
+            Assert.Throws(Of Exception)(Sub() AddSlot(New Date(2030, 3, 5, 10, 0, 0), 1))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>

@@ -123,8 +123,8 @@ Public Module Schedule
 
     ''' <summary>
     ''' Checks only the first row of DT. It refuses the slot if another slot on the same calendar
-    ''' day as its HourFrom contains its start or its end. The row's own Id is excluded, so a
-    ''' modified slot never clashes with its stored copy.
+    ''' day as its HourFrom contains its start or starts within it. The row's own Id is excluded,
+    ''' so a modified slot never clashes with its stored copy.
     ''' </summary>
     Friend Sub Validated(ByVal DT As ScheduleDataTable)
         
@@ -132,16 +132,16 @@ Public Module Schedule
         Dim Condition As String
 
         Dim DR As DataRow = DT.Rows(0)
-        ' Bounds are half-open because HourTo must be strictly later. Against an existing
-        ' 09:00–12:00 slot, 12:00–14:00 passes, but 11:00–13:00 fails because 09:00<=11:00 and
-        ' 12:00>11:00.
+        ' Bounds are half-open. Against an existing 09:00–12:00 slot, 12:00–14:00 and 07:00–09:00
+        ' pass, but 11:00–13:00 fails because 09:00<=11:00 and 12:00>11:00, and 08:00–13:00
+        ' fails because 09:00>=08:00 and 09:00<13:00.
         Condition = _
             "WHERE  Day(" & DT2.HourFromColumn.Caption & ")=" & Date.Parse(DR(DT.HourFromColumn)).Day & _
             " AND " & " Month(" & DT2.HourFromColumn.Caption & ")=" & Date.Parse(DR(DT.HourFromColumn)).Month & _
             " AND " & " Year(" & DT2.HourFromColumn.Caption & ")=" & Date.Parse(DR(DT.HourFromColumn)).Year & _
             " AND " & DT2.IdColumn.Caption & "<>" & DR(DT.IdColumn) & _
-            " AND " & "(" & "(" & DT2.HourFromColumn.Caption & "<=#" & DR(DT.HourFromColumn) & "#" & " AND " & DT2.HourToColumn.Caption & ">#" & DR(DT.HourFromColumn) & "#) " & _
-            "OR" & " (" & DT2.HourFromColumn.Caption & "<=#" & DR(DT.HourToColumn) & "#" & " AND " & DT2.HourToColumn.Caption & ">#" & DR(DT.HourToColumn) & "#) " & _
+            " AND " & "(" & "(" & DT2.HourFromColumn.Caption & "<=" & QueryFormat(DR(DT.HourFromColumn)) & " AND " & DT2.HourToColumn.Caption & ">" & QueryFormat(DR(DT.HourFromColumn)) & ") " & _
+            "OR" & " (" & DT2.HourFromColumn.Caption & ">=" & QueryFormat(DR(DT.HourFromColumn)) & " AND " & DT2.HourFromColumn.Caption & "<" & QueryFormat(DR(DT.HourToColumn)) & ") " & _
             ")"
 
         ' Passing Nothing makes GetList open, commit and close its own connection, so this check
