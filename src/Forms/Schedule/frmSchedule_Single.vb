@@ -215,8 +215,8 @@ Public Class frmSchedule_Single
             If (dtTmp.Rows.Count > 0) Then
 
                 ' Only the short-time text is compared, so seconds are ignored. If the day's first
-                ' appointment does not start at 07.00, the proposal runs from 07.00 to that start.
-                If (FormatDateTime(dtTmp.Rows(0)(dtTmp.HourFromColumn), DateFormat.ShortTime) <> FormatDateTime(dtFrom, DateFormat.ShortTime)) Then
+                ' appointment starts after 07.00, the proposal runs from 07.00 to that start.
+                If (FormatDateTime(dtTmp.Rows(0)(dtTmp.HourFromColumn), DateFormat.ShortTime) > FormatDateTime(dtFrom, DateFormat.ShortTime)) Then
                     dtTo = dtTmp.Rows(0)(dtTmp.HourFromColumn)
                 Else
                     dtFrom = dtTmp.Rows(0)(dtTmp.HourToColumn)
