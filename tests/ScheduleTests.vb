@@ -104,11 +104,11 @@ Public Class ScheduleTests
                     Sub(f)
                         Dim card = CType(f, frmSchedule_Single)
                         Assert.Equal({"07:00", "08:00"}, {card.txtHourFrom.Text, card.txtHourTo.Text})
-                        Assert.Equal(10, card.cmbRemaindersDay.Items.Count)
+                        Assert.Equal(10, card.cmbRemindersDay.Items.Count)
                         card.cmbName.SelectedIndex = card.cmbName.FindStringExact("Bianchi Anna")
                         Assert.Equal("Bianchi Anna", card.txtName.Text)
                         card.chkReminders.Checked = True
-                        card.cmbRemaindersDay.SelectedIndex = 1
+                        card.cmbRemindersDay.SelectedIndex = 1
                         card.cmbPeriod.SelectedIndex = 2
                         card.txtReason.Text = "Contratto"
                         card.btnSave.PerformClick()
@@ -151,7 +151,7 @@ Public Class ScheduleTests
         WithAnswers(Sub() Press(frm, Keys.F2),
                     Sub(f)
                         Dim card = CType(f, frmSchedule_Single)
-                        Assert.Equal({"09:00", "12:00", "Rossi Mario", "Ufficio", "1 settimana", "Occupato"}, {card.txtHourFrom.Text, card.txtHourTo.Text, card.txtName.Text, card.txtSite.Text, card.cmbRemaindersDay.Text, card.cmbPeriod.Text})
+                        Assert.Equal({"09:00", "12:00", "Rossi Mario", "Ufficio", "1 settimana", "Occupato"}, {card.txtHourFrom.Text, card.txtHourTo.Text, card.txtName.Text, card.txtSite.Text, card.cmbRemindersDay.Text, card.cmbPeriod.Text})
                         card.txtSite.Text = "Sala riunioni"
                         card.btnSave.PerformClick()
                     End Sub,

@@ -26,7 +26,7 @@ Partial Class frmSchedule_Single
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSchedule_Single))
         Me.cmbPeriod = New System.Windows.Forms.ComboBox
         Me.Label7 = New System.Windows.Forms.Label
-        Me.cmbRemaindersDay = New System.Windows.Forms.ComboBox
+        Me.cmbRemindersDay = New System.Windows.Forms.ComboBox
         Me.chkReminders = New System.Windows.Forms.CheckBox
         Me.Label6 = New System.Windows.Forms.Label
         Me.txtSite = New xPlanToolkit.Windows.Form.TextBox
@@ -71,17 +71,17 @@ Partial Class frmSchedule_Single
         Me.Label7.TabIndex = 33
         Me.Label7.Text = "Periodo:"
         '
-        'cmbRemaindersDay
+        'cmbRemindersDay
         '
-        Me.cmbRemaindersDay.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
-        Me.cmbRemaindersDay.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
-        Me.cmbRemaindersDay.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbRemaindersDay.Enabled = False
-        Me.cmbRemaindersDay.FormattingEnabled = True
-        Me.cmbRemaindersDay.Location = New System.Drawing.Point(78, 197)
-        Me.cmbRemaindersDay.Name = "cmbRemaindersDay"
-        Me.cmbRemaindersDay.Size = New System.Drawing.Size(119, 21)
-        Me.cmbRemaindersDay.TabIndex = 7
+        Me.cmbRemindersDay.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.cmbRemindersDay.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cmbRemindersDay.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbRemindersDay.Enabled = False
+        Me.cmbRemindersDay.FormattingEnabled = True
+        Me.cmbRemindersDay.Location = New System.Drawing.Point(78, 197)
+        Me.cmbRemindersDay.Name = "cmbRemindersDay"
+        Me.cmbRemindersDay.Size = New System.Drawing.Size(119, 21)
+        Me.cmbRemindersDay.TabIndex = 7
         '
         'chkReminders
         '
@@ -262,7 +262,7 @@ Partial Class frmSchedule_Single
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.cmbPeriod)
         Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.cmbRemaindersDay)
+        Me.Controls.Add(Me.cmbRemindersDay)
         Me.Controls.Add(Me.chkReminders)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.txtSite)
@@ -294,7 +294,7 @@ Partial Class frmSchedule_Single
     End Sub
     Friend WithEvents cmbPeriod As System.Windows.Forms.ComboBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents cmbRemaindersDay As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbRemindersDay As System.Windows.Forms.ComboBox
     Friend WithEvents chkReminders As System.Windows.Forms.CheckBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents txtSite As xPlanToolkit.Windows.Form.TextBox

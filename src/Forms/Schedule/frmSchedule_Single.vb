@@ -20,7 +20,7 @@ Public Class frmSchedule_Single
         ' The combos are filled first, so Fill can select a reminder and period by matching
         ' against their items.
         Call cmbName_Fill()
-        Call cmbRemaindersDay_Fill()
+        Call cmbRemindersDay_Fill()
 
         m_Id = id
         ' GetFreeHour reads this date, so it must be set before that call.
@@ -79,7 +79,7 @@ Public Class frmSchedule_Single
 
             chkReminders.Checked = drTmp.Reminders
             ' The day is passed as integer text to match the combo's value member.
-            If (chkReminders.Checked) Then xPlanToolkit.Windows.ControlUtility.ComboBox.FindByValue(cmbRemaindersDay, CStr(CInt(drTmp.RemindersDay)))
+            If (chkReminders.Checked) Then xPlanToolkit.Windows.ControlUtility.ComboBox.FindByValue(cmbRemindersDay, CStr(CInt(drTmp.RemindersDay)))
 
             xPlanToolkit.Windows.ControlUtility.ComboBox.FindByText(cmbPeriod, drTmp.Period)
 
@@ -115,7 +115,7 @@ Public Class frmSchedule_Single
                 drTmp.Reminders = chkReminders.Checked
 
                 If (chkReminders.Checked) Then
-                    drTmp.RemindersDay = cmbRemaindersDay.SelectedValue
+                    drTmp.RemindersDay = cmbRemindersDay.SelectedValue
                 Else
                     ' Zero is stored when reminders are off, whatever the combo shows.
                     drTmp.RemindersDay = 0
@@ -177,9 +177,9 @@ Public Class frmSchedule_Single
 
 #End Region
 
-#Region " Cmb date remainders fill "
+#Region " Cmb date reminders fill "
 
-    Private Sub cmbRemaindersDay_Fill()
+    Private Sub cmbRemindersDay_Fill()
 
         Try
 
@@ -187,11 +187,11 @@ Public Class frmSchedule_Single
             Dim dtTmp As Data.Common.RemindersDayDataTable = Rules.Common.RemindersDay.GetList()
 
             ' ComboBox bind ****************************************************
-            cmbRemaindersDay.DisplayMember = dtTmp.DescriptionColumn.Caption
-            cmbRemaindersDay.ValueMember = dtTmp.DayColumn.Caption
+            cmbRemindersDay.DisplayMember = dtTmp.DescriptionColumn.Caption
+            cmbRemindersDay.ValueMember = dtTmp.DayColumn.Caption
 
             ' Load data into the data source ***********************************
-            cmbRemaindersDay.DataSource = dtTmp
+            cmbRemindersDay.DataSource = dtTmp
 
         Catch ex As Exception
             Call Dialog.Show(ex)
@@ -251,7 +251,7 @@ Public Class frmSchedule_Single
 #Region " Chk reminders changes "
 
     Private Sub chkReminders_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkReminders.CheckedChanged
-        cmbRemaindersDay.Enabled = chkReminders.Checked
+        cmbRemindersDay.Enabled = chkReminders.Checked
     End Sub
 
 #End Region
