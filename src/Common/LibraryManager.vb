@@ -106,7 +106,7 @@ Public Class LibraryManager
             root.LibraryMng = Me
             root.IsLibrary = True
             root.IsWithChild = True
-            CType(root, System.Windows.Forms.TreeNode).Expand()
+            root.Expand()
             rt.Add(root)
 
             'Carica le sottoliobrerie

@@ -79,7 +79,7 @@ Public Class frmSchedule_Single
 
             chkReminders.Checked = drTmp.Reminders
             ' The day is passed as integer text to match the combo's value member.
-            If (chkReminders.Checked) Then xPlanToolkit.Windows.ControlUtility.ComboBox.FindByValue(cmbRemindersDay, CStr(CInt(drTmp.RemindersDay)))
+            If (chkReminders.Checked) Then xPlanToolkit.Windows.ControlUtility.ComboBox.FindByValue(cmbRemindersDay, CStr(drTmp.RemindersDay))
 
             xPlanToolkit.Windows.ControlUtility.ComboBox.FindByText(cmbPeriod, drTmp.Period)
 
