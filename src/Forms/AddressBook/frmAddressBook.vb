@@ -127,17 +127,14 @@ Public Class frmAddressBook
     Public Sub Requery()
         ' The same search form instance is reused, so it keeps the values entered the last time it
         ' was shown.
-        Dim frm = m_frmSearch
         ' Visualizza la ricerca
-        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If m_frmSearch.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Imposta il filtro
-            m_Filter = frm.Filter
+            m_Filter = m_frmSearch.Filter
         Else
             ' On cancel, the previous filter and the current grid contents are left unchanged.
             Exit Sub
         End If
-        ' Distrugge la form
-        frm = Nothing
         ' Ricarica tabella
         Grid_Fill()
     End Sub

@@ -92,8 +92,7 @@ Namespace Rules.Common
                 End If
 
                 Dim Id As Long = DT_M.Rows(0)(DT_M.IdColumn)
-                Dim DT As New Data.Common.AddressBookDataTable
-                DT = GetSingle(Id, CommandConnection)
+                Dim DT As Data.Common.AddressBookDataTable = GetSingle(Id, CommandConnection)
 
                 xPlanToolkit.Windows.ControlUtility.DataTable.CopyRow(DT_M.Rows(0), DT.Rows(0), DT)
                 DataPLAN_SDK.Rules.DataAccess.cmdModify(DT, CommandConnection)

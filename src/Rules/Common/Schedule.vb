@@ -151,8 +151,6 @@ Public Module Schedule
             Throw New Exception("Fascia oraria inserita non disponibile.")
         End If
 
-        DR = Nothing
-
     End Sub
 
 #End Region
@@ -202,8 +200,7 @@ Public Module Schedule
             ' Only the first row of DT_M is used. If no stored row has this Id, DT.Rows(0) throws
             ' and an owned transaction is rolled back.
             Dim Id As Long = DT_M.Rows(0).Item(DT_M.IdColumn)
-            Dim DT As New ScheduleDataTable
-            DT = GetSingle(Id, CommandConnection)
+            Dim DT As ScheduleDataTable = GetSingle(Id, CommandConnection)
             ' The edited values are written onto the row just read from the database, and that row
             ' is what cmdModify receives.
             xPlanToolkit.Windows.ControlUtility.DataTable.CopyRow(DT_M.Rows(0), DT.Rows(0), DT)
